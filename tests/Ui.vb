@@ -12,15 +12,15 @@ Imports MainWindow = ATwitPic.ATwitPic
 ''' instance a thread, and the watchers' events come through that thread's message loop.
 ''' </summary>
 Module Ui
-    Private ReadOnly Work As New BlockingCollection(Of Action)
-    Private ReadOnly Worker As Thread = StartWorker()
+    Private ReadOnly Work As New BlockingCollection(Of ThreadStart)
+    Private ReadOnly Worker As Thread = StartThread(Sub()
+                                                        For Each a As ThreadStart In Work.GetConsumingEnumerable()
+                                                            a()
+                                                        Next
+                                                    End Sub)
 
-    Private Function StartWorker() As Thread
-        Dim t As New Thread(Sub()
-                                For Each a As Action In Work.GetConsumingEnumerable()
-                                    a()
-                                Next
-                            End Sub)
+    Private Function StartThread(ByVal Body As ThreadStart) As Thread
+        Dim t As New Thread(Body)
         t.IsBackground = True
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
@@ -76,18 +76,13 @@ Module Ui
         Return Target.GetType.GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Target)
     End Function
 
-    ''' <summary>Closes the main window that an earlier test left open, as the user would.</summary>
-    Sub CloseMainWindow()
-        If Global.ATwitPic.My.MyProject.Forms.ATwitPic.Visible Then Global.ATwitPic.My.MyProject.Forms.ATwitPic.Close()
-    End Sub
-
     ''' <summary>
     ''' The main window behind the trial check: the default instance, its Load handler detached,
     ''' shown and set going as Form1_Load does after the check, with a DirectoryList.ini that names
-    ''' the folders in a new working folder.
+    ''' the folders in a new working folder. The window of an earlier test is closed first.
     ''' </summary>
     Function StartBehindCheck(ByVal ParamArray Folders As String()) As MainWindow
-        CloseMainWindow()
+        If Global.ATwitPic.My.MyProject.Forms.ATwitPic.Visible Then Global.ATwitPic.My.MyProject.Forms.ATwitPic.Close()
         Environment.CurrentDirectory = NewFolder()
         File.WriteAllText("DirectoryList.ini", String.Join(ControlChars.CrLf, Folders) & ControlChars.CrLf)
         Global.ATwitPic.DirectoryList.Clear()
@@ -105,9 +100,7 @@ Module Ui
         probe.Start()
         Dim port As String = CType(probe.LocalEndpoint, Net.IPEndPoint).Port.ToString
         probe.Stop()
-        Dim t As New Thread(Sub() TwitpicStub.TwitpicStub.Main({port, folder}))
-        t.IsBackground = True
-        t.Start()
+        StartThread(Sub() TwitpicStub.TwitpicStub.Main({port, folder}))
         Twitpic.My.MySettings.Default("UploadUrl") = "http://127.0.0.1:" & port & "/api/uploadAndPost"
         Thread.Sleep(500)
         Return folder
