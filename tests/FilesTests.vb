@@ -1,5 +1,3 @@
-Imports Files
-
 Public Class FilesTests
 
     <Fact>

@@ -1,7 +1,3 @@
-Imports ATwitPic
-Imports ScreenAssist
-Imports MainWindow = ATwitPic.ATwitPic
-
 Public Class MainWindowTests
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports ScreenAssist
-
 Public Class StartTests
 
     ''' <summary>

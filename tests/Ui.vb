@@ -1,9 +1,3 @@
-Imports System.Collections.Concurrent
-Imports System.Reflection
-Imports System.Runtime.ExceptionServices
-Imports System.Threading
-Imports MainWindow = ATwitPic.ATwitPic
-
 ' The tests share the program's globals (Definitions, My.Settings), so they run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

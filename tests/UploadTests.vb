@@ -1,5 +1,3 @@
-Imports MainWindow = ATwitPic.ATwitPic
-
 Public Class UploadTests
 
     <Fact>

@@ -5,8 +5,9 @@ Public Class Twitpic
     Private Const CRLF As String = ControlChars.CrLf
 
     ''' <summary>
-    ''' Posts the file, the message and the login as multipart/form-data, the setting read at each
-    ''' call. True when TwitPic answers ok with a media address; any exception returns False.
+    ''' Posts the file, the message and the login as multipart/form-data, reading the setting at
+    ''' each call. True when TwitPic answers ok with a media address; any exception returns False.
+    ''' Tag is taken as the caller gives it; nothing here uses it.
     ''' </summary>
     Function TwitPicUpload(ByVal Filename As String, ByVal Message As String, ByVal Username As String, ByVal Password As String, ByVal Tag As Integer) As Boolean
         Try
