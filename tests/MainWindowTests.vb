@@ -55,13 +55,19 @@ Public Class MainWindowTests
                    Dim main As MainWindow = StartBehindCheck(NewFolder())
                    Dim w As Watcher = Watcherlist(0)
                    main.txtTwitterID.Text = "bob"
-                   main.txtTwitterPassword.Text = "pw"
+                   main.txtTwitterPassword.Text = "bob's pw"
                    main.txtAutoMessege.Text = "see you"
                    main.Close()
                    Assert.Empty(Watcherlist)
                    Assert.True(w.IsDisposed)
                    Global.ATwitPic.My.Settings.Reload()
-                   Assert.Equal({"bob", "pw", "see you"}, {Global.ATwitPic.My.Settings.TwitterUser, Global.ATwitPic.My.Settings.TwitterPassword, Global.ATwitPic.My.Settings.TwitterMessage})
+                   Assert.Equal({"bob", "see you"}, {Global.ATwitPic.My.Settings.TwitterUser, Global.ATwitPic.My.Settings.TwitterMessage})
+
+                   ' The password is not saved as plain text, and the next start reads it back.
+                   Assert.DoesNotContain("bob's pw", Global.ATwitPic.My.Settings.TwitterPassword)
+                   AppSettings.TweetUser.Password = ""
+                   GetType(MainWindow).GetMethod("SetVars", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Global.ATwitPic.My.MyProject.Forms.ATwitPic, Nothing)
+                   Assert.Equal("bob's pw", AppSettings.TweetUser.Password)
                End Sub)
     End Sub
 

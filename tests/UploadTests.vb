@@ -25,6 +25,17 @@ Public Class UploadTests
                    Assert.True(WaitFor(Function() File.ReadAllLines(log).Length = 2))
                    WaitFor(Function() False, 1.5)
                    Assert.Equal(2, File.ReadAllLines(log).Length)
+
+                   ' A picture that takes longer than half a second to copy is posted whole.
+                   Using copy As New FileStream(Path.Combine(folder, "big.jpg"), FileMode.CreateNew, FileAccess.Write, FileShare.Read)
+                       For i As Integer = 1 To 15
+                           copy.Write({CByte(i)}, 0, 1)
+                           copy.Flush()
+                           WaitFor(Function() False, 0.1)
+                       Next
+                   End Using
+                   Assert.True(WaitFor(Function() File.ReadAllLines(log).Length = 3))
+                   Assert.Equal(15, File.ReadAllBytes(Path.Combine(received, "big.jpg")).Length)
                End Sub)
     End Sub
 

@@ -41,7 +41,12 @@ Public Class ATwitPic
         Me.MaximizeBox = False
 
         AppSettings.TweetUser.Username = My.Settings.TwitterUser
-        AppSettings.TweetUser.Password = My.Settings.TwitterPassword
+        Try
+            AppSettings.TweetUser.Password = Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(My.Settings.TwitterPassword), Nothing, DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            ' A password saved before it was encrypted, or none, is read as it stands.
+            AppSettings.TweetUser.Password = My.Settings.TwitterPassword
+        End Try
 
         txtAutoMessege.Text = My.Settings.TwitterMessage
     End Sub
@@ -96,7 +101,8 @@ Public Class ATwitPic
         ' The TextChanged handlers keep TweetUser in step with the boxes, so it can be saved
         ' directly.
         My.Settings.TwitterUser = AppSettings.TweetUser.Username
-        My.Settings.TwitterPassword = AppSettings.TweetUser.Password
+        ' The password is saved encrypted with the user's own key.
+        My.Settings.TwitterPassword = Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(AppSettings.TweetUser.Password), Nothing, DataProtectionScope.CurrentUser))
         My.Settings.TwitterMessage = txtAutoMessege.Text
 
         My.Settings.Save()

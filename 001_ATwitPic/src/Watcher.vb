@@ -30,8 +30,8 @@ Public Class Watcher
         TweetCreds = Cedentials
         AutoMessage = Message
         Main()
-        ' The timer stays stopped until a Created event starts it. The scan then runs half a
-        ' second later, and files created in that window share one scan.
+        ' The timer stays stopped until a Created or Changed event starts it. The scan runs half a
+        ' second after the last write, and files created in that window share one scan.
         tmrDelay.Interval = 500
         tmrDelay.Stop()
     End Sub
@@ -52,7 +52,9 @@ Public Class Watcher
 
 
     Private Sub fswWatcher_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles fswWatcher.Changed
-
+        ' Each write starts the half second again, so a file still being copied is sent whole.
+        tmrDelay.Stop()
+        tmrDelay.Start()
     End Sub
 
     Private Sub fswWatcher_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles fswWatcher.Created
