@@ -64,7 +64,6 @@ Public Class FilesClass
     Function ReadAllListOfString(ByVal Filename As String, ByRef StringList As List(Of String)) As Boolean
         Dim TempBuffer As String = ""
         Dim crlfIdx As Integer = 0
-        Dim aString As String = ""
         ' StringList must already exist and is appended to, not cleared. If the read fails,
         ' TempBuffer stays empty and one empty entry is still added.
         Dim rtv As Boolean = ReadTextFile(Filename, TempBuffer)
