@@ -259,9 +259,9 @@ Public Class ATwitPic
 
         Dim s As String = vbNewLine
 
-        Dim limit As String = My.Application.Info.Description & s & s
+        Dim description As String = My.Application.Info.Description & s & s
 
-        Return Application.ProductName & s & "Version " & Application.ProductVersion & s & Chr(169) & My.Application.Info.Copyright & s & "All Rights Reserved" & s & s & limit & s
+        Return Application.ProductName & s & "Version " & Application.ProductVersion & s & Chr(169) & My.Application.Info.Copyright & s & "All Rights Reserved" & s & s & description & s
 
     End Function
 
